@@ -44,6 +44,15 @@ Public MustInherit Class SetupTest
         Return IO.Path.Combine(Temp, "telvevik-test-" & Guid.NewGuid().ToString("N"))
     End Function
 
+    ''' <summary>Opens the setup, types the folder, sets the options and clicks Install.</summary>
+    Protected Shared Function Install(ByVal folder As String, ByVal options As Action(Of installer)) As installer
+        Dim form = Open()
+        form.TextBox1.Text = folder
+        options(form)
+        Raise(form.Label4, "OnClick", EventArgs.Empty)
+        Return form
+    End Function
+
     ''' <summary>Waits up to ten seconds for a file that another process writes.</summary>
     Protected Shared Function WaitForText(ByVal path As String) As String
         For i = 1 To 100

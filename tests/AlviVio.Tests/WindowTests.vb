@@ -37,7 +37,10 @@ Public Class WindowTests
         Assert.Equal(New Point(start.X + 30, start.Y + 20), form.Location)
 
         form.Button2.PerformClick()
-        Application.DoEvents()
+        For i = 1 To 100
+            If form.WindowState = FormWindowState.Minimized Then Exit For
+            Application.DoEvents() : Threading.Thread.Sleep(20) ' the window manager minimizes it
+        Next
         Assert.Equal(FormWindowState.Minimized, form.WindowState)
         form.Button3.PerformClick()
         Assert.True(form.IsDisposed)
