@@ -12,7 +12,6 @@ Public Class HostTests
         Install(folder, Sub(f)
                             f.CheckBox1.Checked = checked
                             f.CheckBox2.Checked = checked
-                            f.CheckBox4.Checked = False
                         End Sub)
         For Each shortcut In shortcuts
             Assert.Equal(checked, IO.File.Exists(shortcut))
@@ -29,11 +28,7 @@ Public Class HostTests
         IO.File.Delete(log)
         IO.File.WriteAllText(marker, "")
         Dim folder = NewFolder()
-        Install(folder, Sub(f)
-                            f.CheckBox1.Checked = False
-                            f.CheckBox2.Checked = False
-                            f.CheckBox4.Checked = False
-                        End Sub)
+        Install(folder)
         Assert.False(IO.File.Exists(marker))
         Assert.Equal("/Delete /TN Telvevik startup /F" & vbLf, WaitForText(log))
         IO.Directory.Delete(folder, True)

@@ -9,12 +9,7 @@ Public Class InstallTests
     <Fact>
     Public Sub FreshInstallWritesTheProductAndItsUninstallEntry()
         Dim folder = NewFolder()
-        Dim form = Install(folder, Sub(f)
-                                       f.ComboBox1.SelectedItem = "German (Deutsch)"
-                                       f.CheckBox1.Checked = False
-                                       f.CheckBox2.Checked = False
-                                       f.CheckBox4.Checked = False
-                                   End Sub)
+        Dim form = Install(folder, Sub(f) f.ComboBox1.SelectedItem = "German (Deutsch)")
         For Each program In Programs
             Assert.True(IO.File.Exists(folder & "/" & program & ".exe"), program)
         Next
@@ -40,12 +35,7 @@ Public Class InstallTests
     <Fact>
     Public Sub UncheckedInitialScanIsNotInstalled()
         Dim folder = NewFolder()
-        Install(folder, Sub(f)
-                            f.CheckBox1.Checked = False
-                            f.CheckBox2.Checked = False
-                            f.CheckBox3.Checked = False
-                            f.CheckBox4.Checked = False
-                        End Sub)
+        Install(folder, Sub(f) f.CheckBox3.Checked = False)
         Assert.True(IO.File.Exists(folder & "/Telvevik Personal Guard.exe"))
         Assert.False(IO.File.Exists(folder & "/initialscan.exe"))
         IO.Directory.Delete(folder, True)
@@ -54,10 +44,7 @@ Public Class InstallTests
     <Fact>
     Public Sub ProductStartsAfterInstallation()
         Dim folder = NewFolder()
-        Install(folder, Sub(f)
-                            f.CheckBox1.Checked = False
-                            f.CheckBox2.Checked = False
-                        End Sub)
+        Install(folder, Sub(f) f.CheckBox4.Checked = True)
         Assert.Equal("Telvevik Personal Guard.exe " & vbCrLf, WaitForText(folder & "/standin.log"))
         IO.Directory.Delete(folder, True)
     End Sub
@@ -79,11 +66,7 @@ Public Class InstallTests
         IO.File.WriteAllText(folder & "/quarantine/quarantinedata.txt", "old record")
         IO.File.WriteAllText(folder & "/language/Old.lng", "")
 
-        Install(folder, Sub(f)
-                            f.CheckBox1.Checked = False
-                            f.CheckBox2.Checked = False
-                            f.CheckBox4.Checked = False
-                        End Sub)
+        Install(folder)
         Assert.Equal("old heuristics", IO.File.ReadAllText(folder & "/heurlist.db"))
         Assert.Equal("old whitelist", IO.File.ReadAllText(folder & "/whitelist.db"))
         Assert.Equal("old record", IO.File.ReadAllText(folder & "/quarantine/quarantinedata.txt"))

@@ -44,11 +44,17 @@ Public MustInherit Class SetupTest
         Return IO.Path.Combine(Temp, "telvevik-test-" & Guid.NewGuid().ToString("N"))
     End Function
 
-    ''' <summary>Opens the setup, types the folder, sets the options and clicks Install.</summary>
-    Protected Shared Function Install(ByVal folder As String, ByVal options As Action(Of installer)) As installer
+    ''' <summary>
+    ''' Opens the setup, types the folder and clicks Install. The shortcut and start boxes, whose
+    ''' work lands outside the folder, are unchecked unless the options check them again.
+    ''' </summary>
+    Protected Shared Function Install(ByVal folder As String, Optional ByVal options As Action(Of installer) = Nothing) As installer
         Dim form = Open()
         form.TextBox1.Text = folder
-        options(form)
+        form.CheckBox1.Checked = False
+        form.CheckBox2.Checked = False
+        form.CheckBox4.Checked = False
+        If options IsNot Nothing Then options(form)
         Raise(form.Label4, "OnClick", EventArgs.Empty)
         Return form
     End Function
