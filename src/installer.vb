@@ -408,13 +408,17 @@ Public Class installer
 
         Try
             Try
-                ' Stops running parts of the product so their files can be replaced. The current
-                ' process is skipped because its name may match too. One Try covers the whole
-                ' loop, so an exception on one process leaves any later matches running.
+                ' Stops running parts of the product so their files can be replaced, and waits for
+                ' each to exit. The current process is skipped because its name may match too. A
+                ' process that can't be stopped (already exited, access denied) is passed over.
                 For Each pp As Process In Process.GetProcesses
                     If pp.ProcessName.Contains("telvevik-") Or pp.ProcessName.Contains("AlviVio") Or CStr(pp.ProcessName) = "xvirusupdate" Or CStr(pp.ProcessName) = "Telvevik Personal Guard" Or CStr(pp.ProcessName) = "startup" Or CStr(pp.ProcessName) = "The padlock" Or CStr(pp.ProcessName) = "The Passguard" Then
                         If Not (pp.Id = Process.GetCurrentProcess.Id) Then
-                            pp.Kill()
+                            Try
+                                pp.Kill()
+                                pp.WaitForExit()
+                            Catch notstopped As Exception
+                            End Try
                         End If
 
                     End If
@@ -424,8 +428,7 @@ Public Class installer
             Catch notrunning As Exception
             End Try
 
-            ' Kill does not wait for the process to exit; the pause gives the processes time to
-            ' release their files.
+            ' The pause gives the stopped processes time to release their files.
             Threading.Thread.Sleep(100)
 
             ' The old version must be read before the executable is deleted below. If it can't be
