@@ -391,7 +391,7 @@ Public Class installer
         Label4.BackColor = ColorTranslator.FromHtml("#229e48")
     End Sub
     Private Sub installbutton_leave() Handles Label4.MouseLeave, PictureBox2.MouseLeave, Label4.MouseLeave, PictureBox2.MouseLeave
-        PictureBox2.Image = My.Resources.sgvsgsg
+        PictureBox2.Image = My.Resources.buttongray
         Label4.BackColor = ColorTranslator.FromHtml("#484848")
     End Sub
 

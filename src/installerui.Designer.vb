@@ -204,7 +204,7 @@ Partial Class installer
         'PictureBox2
         '
         Me.PictureBox2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox2.Image = My.Resources.Resources.sgvsgsg
+        Me.PictureBox2.Image = My.Resources.Resources.buttongray
         Me.PictureBox2.Location = New System.Drawing.Point(291, 120)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(157, 157)

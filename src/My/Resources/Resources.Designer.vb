@@ -230,9 +230,9 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property sgvsgsg() As System.Drawing.Bitmap
+        Friend ReadOnly Property buttongray() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject("sgvsgsg", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("buttongray", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
