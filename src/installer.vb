@@ -61,9 +61,9 @@ Public Class installer
 
         ' On a 64-bit system the default folder is the 32-bit Program Files folder.
         If Environment.Is64BitOperatingSystem = True Then
-            TextBox1.Text = appData2 & "\Telvevik Personal Guard"
+            TextBox1.Text = programFilesX86 & "\Telvevik Personal Guard"
         Else
-            TextBox1.Text = appData & "\Telvevik Personal Guard"
+            TextBox1.Text = programFiles & "\Telvevik Personal Guard"
         End If
 
 
@@ -135,18 +135,17 @@ Public Class installer
 
     ''' <summary>
     ''' Field initializers run before Load, so these are ready when the default folder is chosen.
-    ''' appData2 is the 32-bit folder and appData the native one.
     ''' </summary>
-    Private ReadOnly appData2 As String =
+    Private ReadOnly programFilesX86 As String =
            Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
-    Private ReadOnly appData As String =
+    Private ReadOnly programFiles As String =
         Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
 
     ''' <summary>
     ''' Root of the drive the setup runs from, with a trailing separator. For example, a setup in
     ''' "C:\Setup" gives "C:\", so the marker path becomes "C:\startup.xml".
     ''' </summary>
-    Private ReadOnly cdrive As String = System.IO.Path.GetPathRoot(Application.StartupPath)
+    Private ReadOnly driveRoot As String = System.IO.Path.GetPathRoot(Application.StartupPath)
 
     ''' <summary>
     ''' Applies lngfile to this form. A header line holding "[" and the form name turns on text
@@ -553,11 +552,11 @@ Public Class installer
             Try
                 ' A startup.xml at the drive root marks an old scheduled task. The task is removed
                 ' and the marker deleted. Shell does not wait for SchTasks to finish.
-                If IO.File.Exists(cdrive & "startup.xml") Then
+                If IO.File.Exists(driveRoot & "startup.xml") Then
 
                     Try
                         Shell("SchTasks /Delete /TN ""Telvevik startup"" /F", AppWinStyle.Hide)
-                        IO.File.Delete(cdrive & "startup.xml")
+                        IO.File.Delete(driveRoot & "startup.xml")
                     Catch else_ex As Exception
                     End Try
                 End If
