@@ -155,14 +155,13 @@ Public Class installer
     ''' </summary>
     Sub loadlng()
 
-        Dim lines = lngfile
         Dim placement As String
-        Dim ver As String
+        Dim textmode As String
         Dim str As String
 
         ' Splitting on CR alone leaves the LF of each CRLF pair at the start of the next piece;
         ' the Trim below removes it.
-        For Each line As String In lines.Split(New Char() {vbCr})
+        For Each line As String In lngfile.Split(New Char() {vbCr})
             str = line
             Try
                 ' A literal backslash-n in a language file becomes a line break in the control
@@ -171,19 +170,19 @@ Public Class installer
                 ' Blank lines have length zero and are skipped.
                 If str.Length Then
 
-                    ' ver and placement start unset, which compares as not equal to 1, so the
-                    ' first header decides the mode.
-                    If ver <> 1 Then
+                    ' textmode and placement start unset, which compares as not equal to 1, so
+                    ' the first header decides the mode.
+                    If textmode <> 1 Then
                         If str.Contains("[") Then
 
                             If str.Contains(Me.Name) Then
-                                ver = 1
+                                textmode = 1
                             Else
-                                ver = 0
+                                textmode = 0
                             End If
 
                         Else
-                            ver = 0
+                            textmode = 0
                         End If
                     End If
                     If placement <> 1 Then
@@ -191,7 +190,7 @@ Public Class installer
 
                             If str = "[" & Me.Name & "_placement]" Then
                                 placement = 1
-                                ver = 0
+                                textmode = 0
                             Else
                                 placement = 0
                             End If
@@ -206,19 +205,20 @@ Public Class installer
                     If str.Contains("[") Then
 
                         If str.Contains(Me.Name) Then
-                            ver = 1
+                            textmode = 1
                         Else
-                            ver = 0
+                            textmode = 0
                         End If
 
                     End If
                     ' The placement header also contains the form name, so the check above has
-                    ' just set ver to 1. This check must stay after it to turn ver back to 0.
+                    ' just set textmode to 1. This check must stay after it to turn textmode back
+                    ' to 0.
                     If str.Contains("[") Then
 
                         If str = "[" & Me.Name & "_placement]" Then
                             placement = 1
-                            ver = 0
+                            textmode = 0
                         Else
                             placement = 0
                         End If
@@ -229,29 +229,26 @@ Public Class installer
                     If placement = 1 Then
                         If Not str = "[" & Me.Name & "_placement]" Then
 
-                            Dim llines = str
                             ' Only the text between the first and second "=" is used, so a value
                             ' that contains "=" is cut short.
-                            Dim split As String() = llines.Split("=")
+                            Dim split As String() = str.Split("=")
                             Dim find() As Control = Me.Controls.Find(split(0), True)
-                            Dim ggg As String = split(1)
-                            Dim split2 As String() = ggg.Split(",")
+                            Dim coordinates As String() = split(1).Split(",")
 
                             ' Controls are searched in all nested containers; a name that matches
                             ' no control, or several, is ignored.
                             If find.Count = 1 Then
-                                find(0).Location = New Point(CInt(split2(0)), CInt(split2(1)))
+                                find(0).Location = New Point(CInt(coordinates(0)), CInt(coordinates(1)))
                             End If
 
                         End If
                     End If
-                    If ver = 1 Then
+                    If textmode = 1 Then
 
                         ' "(ver)" in a translation becomes the product version.
                         str = str.Replace("(ver)", Application.ProductVersion)
 
-                        Dim lines2 = str
-                        Dim split As String() = lines2.Split("=")
+                        Dim split As String() = str.Split("=")
                         Dim find() As Control = Me.Controls.Find(split(0), True)
 
                         If find.Count = 1 Then
