@@ -95,7 +95,7 @@ Public Class installer
                 Try
                     ComboBox1.SelectedItem = IO.File.ReadAllText(TextBox1.Text & "\currentlng.dat")
                     loadresourcelng()
-                Catch else_ex As Exception
+                Catch ex As Exception
                     autodetect()
                 End Try
             Else
@@ -386,7 +386,7 @@ Public Class installer
         PictureBox2.Image = My.Resources.buttongreen
         Label4.BackColor = ColorTranslator.FromHtml("#229e48")
     End Sub
-    Private Sub installbutton_leave() Handles Label4.MouseLeave, PictureBox2.MouseLeave, Label4.MouseLeave, PictureBox2.MouseLeave
+    Private Sub installbutton_leave() Handles Label4.MouseLeave, PictureBox2.MouseLeave
         PictureBox2.Image = My.Resources.buttongray
         Label4.BackColor = ColorTranslator.FromHtml("#484848")
     End Sub
@@ -408,7 +408,7 @@ Public Class installer
                 ' each to exit. The current process is skipped because its name may match too. A
                 ' process that can't be stopped (already exited, access denied) is passed over.
                 For Each pp As Process In Process.GetProcesses
-                    If pp.ProcessName.Contains("telvevik-") Or pp.ProcessName.Contains("AlviVio") Or CStr(pp.ProcessName) = "xvirusupdate" Or CStr(pp.ProcessName) = "Telvevik Personal Guard" Or CStr(pp.ProcessName) = "startup" Or CStr(pp.ProcessName) = "The padlock" Or CStr(pp.ProcessName) = "The Passguard" Then
+                    If pp.ProcessName.Contains("telvevik-") Or pp.ProcessName.Contains("AlviVio") Or pp.ProcessName = "xvirusupdate" Or pp.ProcessName = "Telvevik Personal Guard" Or pp.ProcessName = "startup" Or pp.ProcessName = "The padlock" Or pp.ProcessName = "The Passguard" Then
                         If Not (pp.Id = Process.GetCurrentProcess.Id) Then
                             Try
                                 pp.Kill()
@@ -554,7 +554,7 @@ Public Class installer
                     Try
                         Shell("SchTasks /Delete /TN ""Telvevik startup"" /F", AppWinStyle.Hide)
                         IO.File.Delete(driveRoot & "startup.xml")
-                    Catch else_ex As Exception
+                    Catch ex As Exception
                     End Try
                 End If
 
@@ -644,7 +644,6 @@ Public Class installer
 
             If CheckBox2.Checked = True Then
                 Dim WshShell = CreateObject("WScript.Shell")
-                WshShell = CreateObject("WScript.Shell")
                 Dim directory = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu)
                 Dim startmenu = WshShell.CreateShortcut(directory & "\Telvevik.lnk")
                 startmenu.TargetPath = TextBox1.Text & "\Telvevik Personal Guard.exe"
@@ -654,12 +653,11 @@ Public Class installer
 
             If CheckBox1.Checked = True Then
 
-                Dim WsShell = CreateObject("WScript.Shell")
-                WsShell = CreateObject("WScript.Shell")
-                Dim directory2 = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-                Dim startmenu2 = WsShell.CreateShortcut(directory2 & "\Telvevik.lnk")
-                startmenu2.TargetPath = TextBox1.Text & "\Telvevik Personal Guard.exe"
-                startmenu2.Save()
+                Dim WshShell = CreateObject("WScript.Shell")
+                Dim directory = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+                Dim desktop = WshShell.CreateShortcut(directory & "\Telvevik.lnk")
+                desktop.TargetPath = TextBox1.Text & "\Telvevik Personal Guard.exe"
+                desktop.Save()
 
             End If
 
