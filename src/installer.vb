@@ -399,8 +399,7 @@ Public Class installer
     Private Sub InstallButton_Click() Handles Label4.Click, PictureBox2.Click
 
         Me.Hide()
-        Dim Version As String
-        Dim thisVersionInfo As FileVersionInfo
+        Dim installedVersion As String
 
         Try
             Try
@@ -431,8 +430,7 @@ Public Class installer
             ' read, the folder is treated as a fresh install, and both databases are replaced.
             If alreadyinstalled = 1 Then
                 Try
-                    thisVersionInfo = FileVersionInfo.GetVersionInfo(TextBox1.Text & "\Telvevik Personal Guard.exe")
-                    Version = thisVersionInfo.FileVersion
+                    installedVersion = FileVersionInfo.GetVersionInfo(TextBox1.Text & "\Telvevik Personal Guard.exe").FileVersion
                 Catch ex As Exception
 
                     alreadyinstalled = 0
@@ -621,7 +619,7 @@ Public Class installer
             ' The "updated" file is written only when an existing install had a file version
             ' different from this setup's product version.
             If alreadyinstalled = 1 Then
-                If Not Version = Application.ProductVersion Then
+                If Not installedVersion = Application.ProductVersion Then
                     IO.File.WriteAllText(TextBox1.Text & "\updated", My.Resources.updated)
                 End If
 
